@@ -1,0 +1,135 @@
+Imports System.Text
+Imports belsaFen
+Imports MySql.Data.MySqlClient
+
+Public Class mySqlForm
+    Private conn As MySqlConnection
+    Private data As DataTable
+    Private da As MySqlDataAdapter
+    Private cb As MySqlCommandBuilder
+    Private _link As LinkMysql
+
+    Public Sub New()
+        InitializeComponent()
+
+    End Sub
+
+    Private Sub connectBtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles connectBtn.Click
+        If conn IsNot Nothing Then
+            conn.Close()
+        End If
+
+        ' pooling=false makes Close end the server session instead of returning it to a pool.
+        Dim myConStr As String = _
+            String.Format( _
+            "server={0};user id={1}; password={2}; database=mysql; pooling=false", _
+            server.Text, userid.Text, password.Text)
+        ' Connect runs only when _link is created here. An existing _link is reused as it is, so
+        ' changed server, user or password fields are not applied.
+        If _link Is Nothing Then
+            _link = New LinkMysql
+            _link.Connect(myConStr)
+            MessageBox.Show("连接完成!")
+        End If
+        Try
+            _link.GetDatabases(databaseList)
+        Catch ex As MySqlException
+            MessageBox.Show("Error connecting to the server: " & ex.Message)
+        End Try
+
+    End Sub
+
+    Private Sub databaseList_SelectedIndexChanged( _
+        ByVal sender As Object, ByVal e As EventArgs)
+        _link.GetTables(databaseList.Text, tables)
+    End Sub
+
+    Private Sub tables_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+        data = _link.GetTablesData(tables.SelectedItem.ToString())
+        dataGrid.DataSource = data
+    End Sub
+
+    Private Sub updateBtn_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ' GetChanges returns Nothing when no rows were edited.
+        _link.UpdateData(data.GetChanges())
+    End Sub
+
+    Private Sub btnExMysql_Click(ByVal sender As Object, ByVal e As EventArgs)
+        btnExMysql.Enabled = False
+        ' Errors are swallowed so the button is always re-enabled.
+        Try
+            _link.ExecuteNonQuery(txtSql.Text)
+        Catch ex As Exception
+        End Try
+        btnExMysql.Enabled = True
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        Button1.Enabled = False
+
+        Dim sh As New ShowHelper
+        Dim fc As New FolderBrowserDialog
+        fc.RootFolder = Environment.SpecialFolder.MyComputer
+        If (fc.ShowDialog = DialogResult.OK) Then
+            Dim folder As String = fc.SelectedPath
+            txtFolder.Text = folder
+            sh.ShowFolderFile(folder, lbfiles)
+        End If
+        Button1.Enabled = True
+    End Sub
+
+    Private _sqlArray As ArrayList
+    Private Sub btnExecute_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnEMysql.Click
+        Try
+            For Each mysql As String In _sqlArray
+
+            Next
+
+        Catch ex As Exception
+            MessageBox.Show(ex.StackTrace)
+        End Try
+
+    End Sub
+
+    Private Sub btnGenSql_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGenExecute.Click
+        '执行时的语句模板
+        Dim mySb As New StringBuilder
+        Dim mySqlTemplate As String = tsqltemplate.Text.Trim()
+        ' The list persists across clicks, so each generate appends to the statements from earlier
+        ' runs.
+        If _sqlArray Is Nothing Then
+            _sqlArray = New ArrayList
+        End If
+        Dim filename As Object
+        Dim sqlCmd As String
+        For Each filename In lbfiles.Items
+            ' Every "@filename" is replaced, case-sensitively, by the list item text. For example,
+            ' "LOAD DATA INFILE '@filename'" with item a.txt gives "LOAD DATA INFILE 'a.txt'".
+            sqlCmd = mySqlTemplate.Replace("@filename", filename.ToString())
+            mySb.AppendLine(sqlCmd)
+            _sqlArray.Add(sqlCmd)
+        Next
+
+        Dim sh As New ShowHelper
+
+        ' The output is one statement per line, written into the single-statement box.
+        txtSql.Text = mySb.ToString()
+
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+        If _link Is Nothing Then
+            _link = New LinkMysql
+            _link.Connect(txtConString.Text.Trim())
+            MessageBox.Show("连接完成!")
+        End If
+    End Sub
+
+    Private Sub mySqlForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If _link Is Nothing Then
+            _link = New LinkMysql
+            ' This pre-fills the connection string format that Button2 connects with.
+            txtConString.Text = _link.GetConStrFormat()
+        End If
+    End Sub
+End Class
