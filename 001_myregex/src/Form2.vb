@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class Form2
     Private _imagedownloader As belsaFen.ImageDownLoader
-    Private _pageLoader As GetWebPage
+    Private _pageLoader As belsaFen.HttpDownLoader
     Private _changPinInfo As Hashtable
     Private regArray As ArrayList
     Private urlarray As New ArrayList

@@ -24,13 +24,13 @@ Public Class mySqlForm
             String.Format( _
             "server={0};user id={1}; password={2}; database=mysql; pooling=false", _
             server.Text, userid.Text, password.Text)
-        ' Connect runs only when _link is created here. An existing _link is reused as it is, so
-        ' changed server, user or password fields are not applied.
+        ' An existing _link is reused; Connect closes its earlier connection and opens one with
+        ' the current server, user and password fields.
         If _link Is Nothing Then
             _link = New LinkMysql
-            _link.Connect(myConStr)
-            MessageBox.Show("连接完成!")
         End If
+        _link.Connect(myConStr)
+        MessageBox.Show("连接完成!")
         Try
             _link.GetDatabases(databaseList)
         Catch ex As MySqlException
@@ -40,21 +40,21 @@ Public Class mySqlForm
     End Sub
 
     Private Sub databaseList_SelectedIndexChanged( _
-        ByVal sender As Object, ByVal e As EventArgs)
+        ByVal sender As Object, ByVal e As EventArgs) Handles databaseList.SelectedIndexChanged
         _link.GetTables(databaseList.Text, tables)
     End Sub
 
-    Private Sub tables_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub tables_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tables.SelectedIndexChanged
         data = _link.GetTablesData(tables.SelectedItem.ToString())
         dataGrid.DataSource = data
     End Sub
 
-    Private Sub updateBtn_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub updateBtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles updateBtn.Click
         ' GetChanges returns Nothing when no rows were edited.
         _link.UpdateData(data.GetChanges())
     End Sub
 
-    Private Sub btnExMysql_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnExMysql_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExMysql.Click
         btnExMysql.Enabled = False
         ' Errors are swallowed so the button is always re-enabled.
         Try
@@ -82,7 +82,7 @@ Public Class mySqlForm
     Private Sub btnExecute_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnEMysql.Click
         Try
             For Each mysql As String In _sqlArray
-
+                _link.ExecuteNonQuery(mysql)
             Next
 
         Catch ex As Exception
@@ -120,9 +120,9 @@ Public Class mySqlForm
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
         If _link Is Nothing Then
             _link = New LinkMysql
-            _link.Connect(txtConString.Text.Trim())
-            MessageBox.Show("连接完成!")
         End If
+        _link.Connect(txtConString.Text.Trim())
+        MessageBox.Show("连接完成!")
     End Sub
 
     Private Sub mySqlForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
