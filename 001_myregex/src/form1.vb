@@ -24,9 +24,10 @@ Public Class Form1
             Try
                 ' The encoding name is taken from the combo box text as typed; GetEncoding throws
                 ' for an unknown name, and only WebException is caught below.
-                Dim downStream As New System.IO.StreamReader(client.OpenRead(uri), System.Text.Encoding.GetEncoding(cbCoding.Text.Trim))
+                Using downStream As New System.IO.StreamReader(client.OpenRead(uri), System.Text.Encoding.GetEncoding(cbCoding.Text.Trim))
 
-                Return downStream.ReadToEnd()
+                    Return downStream.ReadToEnd()
+                End Using
             Catch webex As Net.WebException
                 ' A 401 or 404 returns an empty string and any other HTTP status is rethrown. A
                 ' WebException with no HTTP response returns Nothing.

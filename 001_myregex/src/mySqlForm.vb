@@ -112,8 +112,8 @@ Public Class mySqlForm
 
         Dim sh As New ShowHelper
 
-        ' The output is one statement per line, written into the single-statement box.
-        txtSql.Text = mySb.ToString()
+        ' The output is one statement per line, written into the 生成的语句 box.
+        tsqlResult.Text = mySb.ToString()
 
     End Sub
 

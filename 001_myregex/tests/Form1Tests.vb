@@ -4,13 +4,16 @@ Public Class Form1Tests
     Inherits FormTest(Of Form1)
 
     <Fact>
-    Public Sub DownloadPutsThePageIntoTxtWeb()
+    Public Sub DownloadPutsEachPageIntoTxtWeb()
         Using server As New WebServer(), dialogs As New Dialogs()
-            server.Pages("/page.html") = Text.Encoding.GetEncoding("gb2312").GetBytes("<title>网页</title>")
-            Box("txturl").Text = server.Address & "page.html"
-            Click(_form, "btndownload")
-            Assert.Equal("<title>网页</title>", Box("txtWeb").Text)
-            Assert.Equal({"下载完毕"}, dialogs.Messages)
+            ' three pages from one server: each response must be closed, or the third one waits
+            For Each name As String In {"a", "b", "c"}
+                server.Pages("/" & name & ".html") = Text.Encoding.GetEncoding("gb2312").GetBytes("<title>网页" & name & "</title>")
+                Box("txturl").Text = server.Address & name & ".html"
+                Click(_form, "btndownload")
+                Assert.Equal("<title>网页" & name & "</title>", Box("txtWeb").Text)
+            Next
+            Assert.Equal({"下载完毕", "下载完毕", "下载完毕"}, dialogs.Messages)
         End Using
     End Sub
 

@@ -58,7 +58,7 @@ Public Class mySqlFormTests
 
             Box("tsqltemplate").Text = "INSERT INTO items (name) VALUES ('@filename')"
             Click(_form, "btnGenExecute")
-            Assert.Contains("INSERT INTO items (name) VALUES ('" & Path.Combine(folder, "a.txt") & "')", Box("txtSql").Lines)
+            Assert.Contains("INSERT INTO items (name) VALUES ('" & Path.Combine(folder, "a.txt") & "')", Box("tsqlResult").Lines)
             Click(_form, "btnEMysql")
             Assert.Equal(2L, TestDb.Scalar("SELECT COUNT(*) FROM items WHERE name LIKE '" & folder & "/%'"))
             Assert.Equal({"连接完成!"}, dialogs.Messages)

@@ -37,10 +37,12 @@ namespace belsaFen
 				try
 				{
 					System.IO.Stream fp = wc.OpenRead(uri);
-                    System.IO.StreamReader reader = new StreamReader(fp,
-                        System.Text.Encoding.GetEncoding(webCoding));
-                    string result = reader.ReadToEnd();
-                    return result;
+                    using (System.IO.StreamReader reader = new StreamReader(fp,
+                        System.Text.Encoding.GetEncoding(webCoding)))
+                    {
+                        string result = reader.ReadToEnd();
+                        return result;
+                    }
 				}
 				catch (System.Net.WebException ex)
 			    {

@@ -7,12 +7,17 @@ namespace belsaFen.Tests
     public class HttpDownLoaderTests
     {
         [Fact]
-        public void HttpGetReadsThePageInTheEncodingGiven()
+        public void HttpGetReadsEachPageInTheEncodingGiven()
         {
             using (var server = new WebServer())
             {
-                server.Pages["/page.html"] = Encoding.GetEncoding("gb2312").GetBytes("<p>网页</p>");
-                Assert.Equal("<p>网页</p>", new HttpDownLoader("Gb2312").HttpGet(server.Address + "page.html"));
+                var loader = new HttpDownLoader("Gb2312");
+                // three pages from one server: each response must be closed, or the third one waits
+                foreach (string name in new[] { "a", "b", "c" })
+                {
+                    server.Pages["/" + name + ".html"] = Encoding.GetEncoding("gb2312").GetBytes("<p>网页" + name + "</p>");
+                    Assert.Equal("<p>网页" + name + "</p>", loader.HttpGet(server.Address + name + ".html"));
+                }
             }
         }
 
