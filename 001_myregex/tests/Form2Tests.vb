@@ -87,7 +87,7 @@ Public Class Form2Tests
 
     <Fact>
     Public Sub BatchDownloadSavesEveryListedFile()
-        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "down" & Guid.NewGuid().ToString("N"))).FullName
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), TestDb.Unique())).FullName
         Using server As New WebServer(), dialogs As New Dialogs(Dialogs.PickFolder(folder))
             For i As Integer = 1 To 5
                 server.Pages("/f/" & i & ".jpg") = New Byte() {CByte(i)}

@@ -51,7 +51,7 @@ Public Class mySqlFormTests
         File.WriteAllText(Path.Combine(folder, "b.txt"), "")
         Using dialogs As New Dialogs(Dialogs.PickFolder(folder))
             Assert.Equal(New belsaFen.LinkMysql().GetConStrFormat(), Box("txtConString").Text)
-            Box("txtConString").Text = String.Format(Box("txtConString").Text, TestDb.Server, TestDb.User, TestDb.Password, TestDb.Database)
+            Box("txtConString").Text = TestDb.ConnectionString(TestDb.Password)
             Click(_form, "Button2")
             Click(_form, "Button1")
             Assert.Equal({"a.txt", "b.txt"}, Find(Of ListBox)(_form, "lbfiles").Items.Cast(Of String)().Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
