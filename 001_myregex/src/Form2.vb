@@ -57,10 +57,9 @@ Public Class Form2
 
                 lbStatus.Text = "正在处理第" & index.ToString & "个,共" & count.ToString & "个"
 
-                index += 1
-
                 Application.DoEvents()
             Next
+            index += 1
         Next
         Dim dirname As String = System.AppDomain.CurrentDomain.BaseDirectory
         Dim path As String

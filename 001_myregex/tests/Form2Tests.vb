@@ -73,6 +73,7 @@ Public Class Form2Tests
     <Fact>
     Public Sub ProcessWritesTheMatchesOfEveryPageToAFile()
         Dim result As String = Process(False)
+        Assert.Equal("正在处理第2个,共2个", Find(Of Label)(_form, "lbStatus").Text)
         For Each match As String In {"<b>1</b>", "<b>2</b>", "<i>"}
             Assert.Contains(match, result)
         Next
