@@ -8,6 +8,9 @@ Public Class Form2
     Private _changPinInfo As Hashtable
     Private regArray As ArrayList
     Private urlarray As New ArrayList
+    ' One helper shows both lists, so lbUrlList, the last shown, keeps one set of double-click and
+    ' Delete handlers however often the lists are redrawn.
+    Private _listHelper As New ShowHelper
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Button1.Enabled = False
 
@@ -25,7 +28,15 @@ Public Class Form2
         ' disabled button stops a second run from starting.
         For Each v As String In urlarray
             Dim url As String = v
-            Dim loadhtml As String = loader.HttpGet(url, "", "")
+            Dim loadhtml As String
+            Try
+                loadhtml = loader.HttpGet(url, "", "")
+            Catch ex As Exception
+                ' An unknown encoding name or an HTTP status other than 401 and 404 ends the run.
+                MessageBox.Show(ex.Message)
+                Button1.Enabled = True
+                Return
+            End Try
 
             ' Reset to the full page for every address, so chained matching never carries over
             ' from the previous page.
@@ -182,7 +193,9 @@ Public Class Form2
 
     End Sub
     Private Function GetFileExt(ByVal filename As String) As String
-        ' With no dot, -1 + 1 = 0 returns the whole string.
+        ' Only the part after the last "/" counts, so dots in the host are never taken; with no
+        ' dot there, -1 + 1 = 0 returns that whole part.
+        filename = filename.Substring(filename.LastIndexOf("/") + 1)
         Return filename.Substring(filename.LastIndexOf(".") + 1)
     End Function
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -214,9 +227,8 @@ Public Class Form2
         btnaddReg.Enabled = True
     End Sub
     Private Sub ReFreshListBox()
-        Dim Info As New ShowHelper
-        Info.ListBoxShowArray(lbRegList, regArray)
-        Info.ListBoxShowArray(lbUrlList, urlarray)
+        _listHelper.ListBoxShowArray(lbRegList, regArray)
+        _listHelper.ListBoxShowArray(lbUrlList, urlarray)
     End Sub
 
     Private Sub btnAddUrlRule(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -233,7 +245,7 @@ Public Class Form2
         Dim info As New ShowHelper
         info.GetUrlList(txturl.Text.Trim, "*", start, e1, urlarray)
 
-        info.ListBoxShowArray(lbUrlList, urlarray)
+        _listHelper.ListBoxShowArray(lbUrlList, urlarray)
 
         ReFreshListBox()
         Button4.Enabled = True

@@ -33,8 +33,10 @@ Public Class ShowHelper
         Next
     End Sub
     Sub Test() Handles _lbi.DoubleClick
-
-        MessageBox.Show(_lbi.SelectedItem.ToString())
+        ' A double-click beside the items, with nothing selected, shows nothing.
+        If _lbi.SelectedItem IsNot Nothing Then
+            MessageBox.Show(_lbi.SelectedItem.ToString())
+        End If
     End Sub
     Sub KeyDowns(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _lbi.KeyDown
         Dim _lb As ListBox = CType(sender, ListBox)
@@ -131,7 +133,8 @@ Public Class ShowHelper
 
 
         Dim templateUrl As String = ""
-        ' Without a placeholder, the pattern itself is added once and the function returns False.
+        ' Without a placeholder, the pattern itself is added once and the function returns False;
+        ' with one it returns True.
         If patterns.IndexOf(placeholder) = -1 Then
             t_urlarray.Add(patterns)
             Return False
@@ -143,6 +146,7 @@ Public Class ShowHelper
                 End If
 
             Next
+            Return True
         End If
     End Function
     Sub ShowFolderFile(ByVal path As String, ByVal _listbox As ListBox)

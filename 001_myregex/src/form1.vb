@@ -3,11 +3,15 @@ Imports System.Text.RegularExpressions
 Public Class Form1
 
     Private Sub button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btndownload.Click
-        Button1.Enabled = False
+        btndownload.Enabled = False
         ' The download runs on the UI thread, so the form does not respond until it finishes.
-        txtWeb.Text = HttpGet(txturl.Text.Trim())
-        MessageBox.Show("下载完毕")
-        Button1.Enabled = True
+        Try
+            txtWeb.Text = HttpGet(txturl.Text.Trim())
+            MessageBox.Show("下载完毕")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+        btndownload.Enabled = True
     End Sub
 
     Private Sub txturl_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles txturl.MouseClick
@@ -23,8 +27,10 @@ Public Class Form1
 
             Try
                 ' The encoding name is taken from the combo box text as typed; GetEncoding throws
-                ' for an unknown name, and only WebException is caught below.
-                Using downStream As New System.IO.StreamReader(client.OpenRead(uri), System.Text.Encoding.GetEncoding(cbCoding.Text.Trim))
+                ' for an unknown name before the page is opened, and the button's handler shows
+                ' that message.
+                Dim coding As System.Text.Encoding = System.Text.Encoding.GetEncoding(cbCoding.Text.Trim)
+                Using downStream As New System.IO.StreamReader(client.OpenRead(uri), coding)
 
                     Return downStream.ReadToEnd()
                 End Using
@@ -58,6 +64,7 @@ Public Class Form1
         If hv.ShowDialog() = Windows.Forms.DialogResult.OK Then
             txtWeb.Text = hv.html
         End If
+        hv.Dispose()
     End Sub
 
     Private Sub button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles button2.Click
@@ -102,6 +109,7 @@ Public Class Form1
         Dim hv As New htmlView()
         hv.html = txtRes.Text
         hv.ShowDialog()
+        hv.Dispose()
     End Sub
 
 
@@ -115,6 +123,7 @@ Public Class Form1
         If x.ShowDialog() = Windows.Forms.DialogResult.OK Then
             txtWeb.Text = x.webSource
         End If
+        x.Dispose()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As EventArgs)

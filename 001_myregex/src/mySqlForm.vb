@@ -31,9 +31,10 @@ Public Class mySqlForm
         End If
         _link.Connect(myConStr)
         MessageBox.Show("连接完成!")
+        ' After a failed Connect (a wrong password) GetDatabases throws InvalidOperationException.
         Try
             _link.GetDatabases(databaseList)
-        Catch ex As MySqlException
+        Catch ex As Exception
             MessageBox.Show("Error connecting to the server: " & ex.Message)
         End Try
 
@@ -50,16 +51,21 @@ Public Class mySqlForm
     End Sub
 
     Private Sub updateBtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles updateBtn.Click
-        ' GetChanges returns Nothing when no rows were edited.
-        _link.UpdateData(data.GetChanges())
+        ' Before a table is shown data is Nothing, and GetChanges returns Nothing when no rows
+        ' were edited: then there is nothing to save.
+        If data IsNot Nothing AndAlso data.GetChanges() IsNot Nothing Then
+            _link.UpdateData(data.GetChanges())
+        End If
     End Sub
 
     Private Sub btnExMysql_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExMysql.Click
         btnExMysql.Enabled = False
-        ' Errors are swallowed so the button is always re-enabled.
+        ' A failing statement shows its message from the link; any other error, such as no
+        ' connection yet, is shown here, and the button is always re-enabled.
         Try
             _link.ExecuteNonQuery(txtSql.Text)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
         btnExMysql.Enabled = True
     End Sub
@@ -95,11 +101,11 @@ Public Class mySqlForm
         '执行时的语句模板
         Dim mySb As New StringBuilder
         Dim mySqlTemplate As String = tsqltemplate.Text.Trim()
-        ' The list persists across clicks, so each generate appends to the statements from earlier
-        ' runs.
+        ' The list is emptied on each click, so 执行sql语句 runs just the statements shown.
         If _sqlArray Is Nothing Then
             _sqlArray = New ArrayList
         End If
+        _sqlArray.Clear()
         Dim filename As Object
         Dim sqlCmd As String
         For Each filename In lbfiles.Items

@@ -31,9 +31,9 @@ Public Class readoledb
                 Dim _fldc As Integer = reader.FieldCount
 
                 For m As Integer = 0 To _fldc - 1
-                    ' A field equal to the empty string is written as the placeholder text, not as
-                    ' nothing.
-                    If reader(m) = "" Then
+                    ' A field whose text is empty, NULL included, is written as the placeholder
+                    ' text, not as nothing; a number is compared by its text too.
+                    If reader(m).ToString() = "" Then
                         _sb.Append("字段为空")
                     Else
                         _sb.Append(reader(m).ToString())

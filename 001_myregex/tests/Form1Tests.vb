@@ -6,6 +6,14 @@ Public Class Form1Tests
     <Fact>
     Public Sub DownloadPutsEachPageIntoTxtWeb()
         Using server As New WebServer(), dialogs As New Dialogs()
+            server.Pages("/a.html") = Text.Encoding.GetEncoding("gb2312").GetBytes("<title>网页a</title>")
+            ' an unknown encoding shows its message, twice, and leaves no response open
+            Dim coding As ComboBox = Find(Of ComboBox)(_form, "cbCoding")
+            coding.Text = "nosuch"
+            Box("txturl").Text = server.Address & "a.html"
+            Click(_form, "btndownload")
+            Click(_form, "btndownload")
+            coding.Text = "Gb2312"
             ' three pages from one server: each response must be closed, or the third one waits
             For Each name As String In {"a", "b", "c"}
                 server.Pages("/" & name & ".html") = Text.Encoding.GetEncoding("gb2312").GetBytes("<title>网页" & name & "</title>")
@@ -13,7 +21,8 @@ Public Class Form1Tests
                 Click(_form, "btndownload")
                 Assert.Equal("<title>网页" & name & "</title>", Box("txtWeb").Text)
             Next
-            Assert.Equal({"下载完毕", "下载完毕", "下载完毕"}, dialogs.Messages)
+            Dim unknown As String = Assert.Throws(Of ArgumentException)(Function() Text.Encoding.GetEncoding("nosuch")).Message
+            Assert.Equal({unknown, unknown, "下载完毕", "下载完毕", "下载完毕"}, dialogs.Messages)
         End Using
     End Sub
 

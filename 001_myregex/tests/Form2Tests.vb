@@ -38,15 +38,20 @@ Public Class Form2Tests
     <Fact>
     Public Sub DoubleClickShowsAndDeleteRemovesTheSelectedItem()
         AddUrlRule("http://h/p*.html", 1, 2)
+        Box("txtRegString").Text = "\d+"
+        Click(_form, "btnaddReg")
         Dim list As ListBox = Find(Of ListBox)(_form, "lbUrlList")
         list.SelectedIndex = 0
         Using dialogs As New Dialogs()
+            ' redrawing the lists again must not show the item once more per redraw
             Raise(list, "OnDoubleClick", EventArgs.Empty)
-            Assert.Equal({"http://h/p1.html"}, dialogs.Messages.Distinct())
+            Assert.Equal({"http://h/p1.html"}, dialogs.Messages)
         End Using
         list.SelectedIndex = 0
         Raise(list, "OnKeyDown", New KeyEventArgs(Keys.Delete))
         Assert.Equal({"http://h/p2.html"}, Items("lbUrlList"))
+        ' nothing is selected after the redraw: a double-click beside the items shows nothing
+        Raise(list, "OnDoubleClick", EventArgs.Empty)
     End Sub
 
     ''' <summary>Runs 开始处理 on two pages with the regexes &lt;b&gt;\d&lt;/b&gt; then &lt;\w&gt;, and returns the file written.</summary>
@@ -77,6 +82,18 @@ Public Class Form2Tests
         For Each match As String In {"<b>1</b>", "<b>2</b>", "<i>"}
             Assert.Contains(match, result)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub ProcessWithAnUnknownEncodingShowsItsMessage()
+        Using server As New WebServer(), dialogs As New Dialogs()
+            server.Pages("/p1.html") = Text.Encoding.ASCII.GetBytes("1")
+            AddUrlRule(server.Address & "p*.html", 1, 1)
+            Find(Of ComboBox)(_form, "cbCoding").Text = "nosuch"
+            Click(_form, "Button1")
+            Assert.Equal({Assert.Throws(Of ArgumentException)(Function() Text.Encoding.GetEncoding("nosuch")).Message}, dialogs.Messages)
+            Assert.True(Find(Of Button)(_form, "Button1").Enabled)
+        End Using
     End Sub
 
     <Fact>

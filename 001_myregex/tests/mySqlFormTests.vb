@@ -4,17 +4,22 @@ Imports System.IO
 Public Class mySqlFormTests
     Inherits FormTest(Of mySqlForm)
 
-    Private Sub Connect()
+    Private Sub Connect(ByVal password As String)
         Box("server").Text = TestDb.Server
         Box("userid").Text = TestDb.User
-        Box("password").Text = TestDb.Password
+        Box("password").Text = password
         Click(_form, "connectBtn")
     End Sub
 
     <Fact>
     Public Sub ConnectBrowseAndUpdateATable()
         Using dialogs As New Dialogs()
-            Connect()
+            ' a wrong password shows its messages; before a table is shown Update saves nothing
+            Connect("wrong" & TestDb.Password)
+            Assert.StartsWith("Error connecting to the server: ", dialogs.Messages.Last())
+            Click(_form, "updateBtn")
+            dialogs.Messages.Clear()
+            Connect(TestDb.Password)
             Dim databases As ComboBox = Find(Of ComboBox)(_form, "databaseList")
             Assert.Contains(TestDb.Database, databases.Items.Cast(Of String)())
             databases.SelectedItem = TestDb.Database
@@ -23,6 +28,7 @@ Public Class mySqlFormTests
             Dim grid As DataGrid = Find(Of DataGrid)(_form, "dataGrid")
             ' InnoDB returns the rows in key order: 1 a, 2 b, 3 c
             Assert.Equal({3, "c"}, {grid(2, 0), grid(2, 1)})
+            Click(_form, "updateBtn") ' no row edited yet
             Dim name As String = TestDb.Unique()
             grid.CurrentRowIndex = 1
             grid(1, 1) = name
@@ -35,8 +41,11 @@ Public Class mySqlFormTests
 
     <Fact>
     Public Sub OneStatementRuns()
-        Using New Dialogs()
-            Connect()
+        Using dialogs As New Dialogs()
+            ' with no connection yet the statement's error is shown
+            Click(_form, "btnExMysql")
+            Assert.Single(dialogs.Messages)
+            Connect(TestDb.Password)
             Dim name As String = TestDb.Unique()
             Box("txtSql").Text = "INSERT INTO " & TestDb.Database & ".items (name) VALUES ('" & name & "')"
             Click(_form, "btnExMysql")

@@ -36,9 +36,11 @@ namespace belsaFen
 				}
 				try
 				{
+					// An unknown encoding name throws before the page is opened, so no response is left open.
+					System.Text.Encoding coding = System.Text.Encoding.GetEncoding(webCoding);
 					System.IO.Stream fp = wc.OpenRead(uri);
                     using (System.IO.StreamReader reader = new StreamReader(fp,
-                        System.Text.Encoding.GetEncoding(webCoding)))
+                        coding))
                     {
                         string result = reader.ReadToEnd();
                         return result;

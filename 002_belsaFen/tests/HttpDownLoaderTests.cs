@@ -11,6 +11,10 @@ namespace belsaFen.Tests
         {
             using (var server = new WebServer())
             {
+                server.Pages["/a.html"] = Encoding.ASCII.GetBytes("a");
+                // an unknown encoding throws, twice, and leaves no response open
+                for (int i = 0; i < 2; i++)
+                    Assert.Throws<System.ArgumentException>(() => new HttpDownLoader("nosuch").HttpGet(server.Address + "a.html"));
                 var loader = new HttpDownLoader("Gb2312");
                 // three pages from one server: each response must be closed, or the third one waits
                 foreach (string name in new[] { "a", "b", "c" })
