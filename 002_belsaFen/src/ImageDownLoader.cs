@@ -21,21 +21,25 @@ namespace belsaFen
         /// <returns></returns>
         public bool DownLoadImage(string _downFileUrl, string _savePath)
         {
+            WebResponse wbResponse = null;
             try
             {
                 string  saveImageWithPath = _savePath;
                 string imageUrl = _downFileUrl;
                 WebClient wbclient = new WebClient();//用户响应url路径中返回的数据
                 WebRequest wbRequest = WebRequest.Create(imageUrl);
-                WebResponse wbResponse = wbRequest.GetResponse();
+                wbResponse = wbRequest.GetResponse();
                 long imageSize = wbResponse.ContentLength;
                 Stream wbStream = wbResponse.GetResponseStream();
 
                 StreamReader wbReader = new StreamReader(wbStream);
 
                 // The buffer is sized from the Content-Length header, and the loop reads until the
-                // buffer is full or the stream ends.
-                byte[] buffer = new byte[imageSize];
+                // buffer is full or the stream ends. A response sent in chunks has no length (-1):
+                // then the whole stream is read into the buffer at once.
+                MemoryStream chunks = new MemoryStream();
+                if (imageSize < 0) wbStream.CopyTo(chunks);
+                byte[] buffer = imageSize < 0 ? chunks.ToArray() : new byte[imageSize];
                 int shangbuffer = buffer.Length;
                 int len = 0;
                 while (imageSize > 0)
@@ -45,6 +49,7 @@ namespace belsaFen
                     len += size;
                     shangbuffer -= size;
                 }
+                if (len < imageSize) throw new IOException("文件没有下载完整: " + imageUrl);
                 if (File.Exists(saveImageWithPath)) // 如果文件已经存在
                 {
                     // On a name clash a random number from 0 to 999 goes in before the extension,
@@ -66,19 +71,22 @@ namespace belsaFen
                     }
                 }
 
-                // OpenOrCreate does not truncate, so the bytes are written from offset 0 over
-                // whatever file is already at this path.
-                FileStream fs = new FileStream(saveImageWithPath, FileMode.OpenOrCreate, FileAccess.Write);
-                fs.Write(buffer, 0, buffer.Length);
+                // Create truncates a file that is still at this path, so no old bytes remain.
+                using (FileStream fs = new FileStream(saveImageWithPath, FileMode.Create, FileAccess.Write))
+                    fs.Write(buffer, 0, buffer.Length);
 
                 wbStream.Close();
                 wbReader.Close();
-                fs.Close();
                 return true;
             }
             catch (WebException ex)
             {
                 throw ex;
+            }
+            finally
+            {
+                // closed on every path, so a failed download frees the server's connection too
+                if (wbResponse != null) wbResponse.Close();
             }
         }
 

@@ -29,7 +29,7 @@ namespace belsaFen
             {
                 _connection.Close();
             }
-            else // 否则的话，执行连接操作，创建connection
+            // 然后执行连接操作，用这个连接字符串创建新的connection
             {
                 try
                 {
@@ -66,7 +66,7 @@ namespace belsaFen
             OleDbDataReader reader;
             _comm = new OleDbCommand(sql, _connection);
             _comm.CommandType = CommandType.Text;
-            reader = _comm.ExecuteReader(CommandBehavior.CloseConnection);
+            reader = _comm.ExecuteReader();
             // 这里面不写databaseName 是部分软件的要求
             while (reader.Read())
             {
@@ -74,6 +74,8 @@ namespace belsaFen
                 // this again appends the same names a second time.
                 tables.Items.Add(reader.GetString(1));
             }
+            // The reader is closed and the connection stays open for the next command.
+            reader.Close();
         }
 
         public DataTable GetTablesData(string tablesname)

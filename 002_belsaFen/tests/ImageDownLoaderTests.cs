@@ -19,6 +19,10 @@ namespace belsaFen.Tests
                 // the folders are found by splitting on backslashes
                 Assert.True(new ImageDownLoader().DownLoadImage(server.Address + "a.jpg", _folder + "\\x\\y\\a.jpg"));
                 Assert.Equal(image, File.ReadAllBytes(Path.Combine(_folder, "x", "y", "a.jpg")));
+                // a response sent in chunks has no length
+                server.Pages["/chunked/b.jpg"] = image;
+                new ImageDownLoader().DownLoadImage(server.Address + "chunked/b.jpg", _folder + "\\b.jpg");
+                Assert.Equal(image, File.ReadAllBytes(Path.Combine(_folder, "b.jpg")));
             }
         }
 

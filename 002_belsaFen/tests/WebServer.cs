@@ -6,7 +6,8 @@ using System.Net.Sockets;
 namespace belsaFen.Tests
 {
     /// <summary>
-    /// The tests' own HTTP server on 127.0.0.1: it serves Pages by path, answers 401 to a path
+    /// The tests' own HTTP server on 127.0.0.1: it serves Pages by path (in chunks, with no
+    /// length, under /chunked), answers 401 to a path
     /// under /private without the user "user" and password "pass", the status NNN to /status/NNN,
     /// and 404 to anything else.
     /// </summary>
@@ -46,7 +47,8 @@ namespace belsaFen.Tests
                 response.StatusCode = int.Parse(path.Substring(8));
             else if (Pages.TryGetValue(path, out body))
             {
-                response.ContentLength64 = body.Length;
+                if (path.StartsWith("/chunked/")) response.SendChunked = true;
+                else response.ContentLength64 = body.Length;
                 response.OutputStream.Write(body, 0, body.Length);
             }
             else
