@@ -53,8 +53,9 @@ Public Class mySqlForm
     Private Sub updateBtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles updateBtn.Click
         ' Before a table is shown data is Nothing, and GetChanges returns Nothing when no rows
         ' were edited: then there is nothing to save.
-        If data IsNot Nothing AndAlso data.GetChanges() IsNot Nothing Then
-            _link.UpdateData(data.GetChanges())
+        Dim changes As DataTable = If(data Is Nothing, Nothing, data.GetChanges())
+        If changes IsNot Nothing Then
+            _link.UpdateData(changes)
         End If
     End Sub
 

@@ -37,9 +37,14 @@ namespace belsaFen
                 // The buffer is sized from the Content-Length header, and the loop reads until the
                 // buffer is full or the stream ends. A response sent in chunks has no length (-1):
                 // then the whole stream is read into the buffer at once.
-                MemoryStream chunks = new MemoryStream();
-                if (imageSize < 0) wbStream.CopyTo(chunks);
-                byte[] buffer = imageSize < 0 ? chunks.ToArray() : new byte[imageSize];
+                byte[] buffer;
+                if (imageSize < 0)
+                {
+                    MemoryStream chunks = new MemoryStream();
+                    wbStream.CopyTo(chunks);
+                    buffer = chunks.ToArray();
+                }
+                else buffer = new byte[imageSize];
                 int shangbuffer = buffer.Length;
                 int len = 0;
                 while (imageSize > 0)
