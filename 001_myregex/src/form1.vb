@@ -2,7 +2,7 @@ Imports System.Text.RegularExpressions
 
 Public Class Form1
 
-    Private Sub button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btndownload.Click
+    Private Sub btndownload_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btndownload.Click
         btndownload.Enabled = False
         ' The download runs on the UI thread, so the form does not respond until it finishes.
         Try
@@ -21,7 +21,7 @@ Public Class Form1
         Dim ret As String = Nothing
         Using client As New System.Net.WebClient()
 
-            If (Not [String].IsNullOrEmpty(username)) AndAlso (Not [String].IsNullOrEmpty(password)) Then
+            If (Not String.IsNullOrEmpty(username)) AndAlso (Not String.IsNullOrEmpty(password)) Then
                 client.Credentials = New System.Net.NetworkCredential(username, password)
             End If
 
@@ -72,7 +72,7 @@ Public Class Form1
         Try
             Dim r As New Regex(txtreg.Text)
             Dim mc As MatchCollection = r.Matches(txtWeb.Text)
-            Dim ht_res As New ArrayList
+            Dim distinctValues As New ArrayList
             ' This count includes duplicates, so it can exceed the number of lines written to
             ' txtRes.
             MessageBox.Show("共捕获条数为:" & mc.Count)
@@ -80,12 +80,12 @@ Public Class Form1
             ' give two lines: a and b.
             For Each m As Match In mc
                 Dim value As String = m.Value
-                If Not ht_res.Contains(value) Then
-                    ht_res.Add(value)
+                If Not distinctValues.Contains(value) Then
+                    distinctValues.Add(value)
                 End If
             Next
             Dim string_bd As New System.Text.StringBuilder
-            For Each item As String In ht_res
+            For Each item As String In distinctValues
                 string_bd.AppendLine(item)
             Next
 
@@ -119,11 +119,11 @@ Public Class Form1
     End Sub
 
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
-        Dim x As New myregex.BrowserForm
-        If x.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtWeb.Text = x.webSource
+        Dim browser As New BrowserForm
+        If browser.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            txtWeb.Text = browser.webSource
         End If
-        x.Dispose()
+        browser.Dispose()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As EventArgs)
