@@ -26,8 +26,7 @@ Public Class Form2
         End If
         ' All pages are fetched on the UI thread; DoEvents keeps the form painting, and the
         ' disabled button stops a second run from starting.
-        For Each v As String In urlarray
-            Dim url As String = v
+        For Each url As String In urlarray
             Dim loadhtml As String
             Try
                 loadhtml = loader.HttpGet(url, "", "")
@@ -42,8 +41,7 @@ Public Class Form2
             ' from the previous page.
             html = loadhtml
 
-            For Each var As String In regArray
-                Dim regstring As String = var
+            For Each regstring As String In regArray
 
                 Dim sb As New Text.StringBuilder
                 If ckbLast.Checked Then
@@ -103,7 +101,7 @@ Public Class Form2
         btnAddList.Enabled = False
 
         Try
-            Dim htnew As New Hashtable
+            Dim files As New Hashtable
             Dim urllist() As String
             Dim fileurlstr As String = txtFileUrl.Text.Trim
             Dim filenamestr As String = txtFileName.Text.Trim
@@ -112,50 +110,50 @@ Public Class Form2
                 ' later line keeps a leading LF; the Trim on the id keys removes it.
                 urllist = fileurlstr.Split(vbCrLf)
                 For Each item As String In urllist
-                    Dim item2() As String = item.Split(",")
+                    Dim parts() As String = item.Split(",")
                     Dim downdata As New DownFileData
-                    downdata.FileId = item2(0)
-                    downdata.FileUrl = item2(1)
+                    downdata.FileId = parts(0)
+                    downdata.FileUrl = parts(1)
                     ' A repeated id throws, and the Catch below ends the whole batch before any
                     ' download.
-                    htnew.Add(downdata.FileId.Trim, downdata)
+                    files.Add(downdata.FileId.Trim, downdata)
                 Next
                 Dim namelist() As String = filenamestr.Split(vbCrLf)
                 For Each it As String In namelist
-                    Dim id() As String = it.Split(",")
-                    Dim ids = id(0)
+                    Dim parts() As String = it.Split(",")
+                    Dim id = parts(0)
                     ' Every id in the name list must exist in the address list, or the lookup
                     ' gives Nothing and the next line throws.
-                    Dim item As DownFileData = htnew(ids.Trim)
-                    item.FileName = id(1)
+                    Dim item As DownFileData = files(id.Trim)
+                    item.FileName = parts(1)
                 Next
             End If
 
             If txtNameUrl.Text.Trim <> "" Then
                 Dim namelist() As String = txtNameUrl.Text.Trim.Replace(vbCrLf, "|").Split("|")
                 For Each item As String In namelist
-                    Dim item2() As String = item.Split(",")
+                    Dim parts() As String = item.Split(",")
                     Dim downdata As New DownFileData
                     ' Lines may be "url,name" or "name,url"; an http prefix decides which.
-                    If item2(0).StartsWith("http") Then
-                        downdata.FileUrl = item2(0)
-                        downdata.FileName = item2(1)
+                    If parts(0).StartsWith("http") Then
+                        downdata.FileUrl = parts(0)
+                        downdata.FileName = parts(1)
                     Else
-                        downdata.FileName = item2(0)
-                        downdata.FileUrl = item2(1)
+                        downdata.FileName = parts(0)
+                        downdata.FileUrl = parts(1)
                     End If
 
-                    htnew.Add(downdata.FileUrl, downdata)
+                    files.Add(downdata.FileUrl, downdata)
                 Next
             End If
 
             If txtFileNameAndUrl.Text.Trim <> "" Then
-                Dim arrs() As String = txtFileNameAndUrl.Text.Trim.Replace(vbCrLf, "|").Split("|")
-                For Each item As String In arrs
+                Dim urls() As String = txtFileNameAndUrl.Text.Trim.Replace(vbCrLf, "|").Split("|")
+                For Each item As String In urls
                     Dim downdata As New DownFileData
                     downdata.FileUrl = item
                     downdata.FileName = item.Substring(item.LastIndexOf("/")).Replace(" ", "")
-                    htnew.Add(downdata.FileUrl, downdata)
+                    files.Add(downdata.FileUrl, downdata)
                 Next
             End If
             '====开始下载====
@@ -163,7 +161,7 @@ Public Class Form2
             Dim imagedownload As belsaFen.ImageDownLoader
             imagedownload = New belsaFen.ImageDownLoader
 
-            For Each it As DownFileData In htnew.Values
+            For Each it As DownFileData In files.Values
 
                 lbQueue.Items.Add(it.FileName)
                 Application.DoEvents()
@@ -234,16 +232,16 @@ Public Class Form2
     Private Sub btnAddUrlRule(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Button4.Enabled = False
         Dim start As Integer = 0
-        Dim e1 As Integer = 0
+        Dim last As Integer = 0
         If txtStart.Text.Trim <> "" Then
             start = CInt(txtStart.Text.Trim)
         End If
         If txtEnd.Text.Trim <> "" Then
-            e1 = CInt(txtEnd.Text.Trim)
+            last = CInt(txtEnd.Text.Trim)
         End If
 
         Dim info As New ShowHelper
-        info.GetUrlList(txturl.Text.Trim, "*", start, e1, urlarray)
+        info.GetUrlList(txturl.Text.Trim, "*", start, last, urlarray)
 
         _listHelper.ListBoxShowArray(lbUrlList, urlarray)
 
