@@ -32,7 +32,7 @@ Public Class ShowHelper
             _lbi.Items.Add(str.ToString())
         Next
     End Sub
-    Sub Test() Handles _lbi.DoubleClick
+    Sub ShowSelectedItem() Handles _lbi.DoubleClick
         ' A double-click beside the items, with nothing selected, shows nothing.
         If _lbi.SelectedItem IsNot Nothing Then
             MessageBox.Show(_lbi.SelectedItem.ToString())
@@ -79,12 +79,12 @@ Public Class ShowHelper
     ''' </summary>
     Function RegMatString(ByVal webString As String, ByVal _reg As String) As String
 
-        Dim _regstr As New System.Text.RegularExpressions.Regex(_reg)
-        Dim _macths As System.Text.RegularExpressions.MatchCollection = _regstr.Matches(webString)
+        Dim _regex As New System.Text.RegularExpressions.Regex(_reg)
+        Dim _matches As System.Text.RegularExpressions.MatchCollection = _regex.Matches(webString)
         Dim _result As String = ""
-        Dim str As System.Text.RegularExpressions.Match
-        For Each str In _macths
-            _result += str.Value + vbCrLf
+        Dim _match As System.Text.RegularExpressions.Match
+        For Each _match In _matches
+            _result += _match.Value + vbCrLf
         Next
         Return _result
     End Function
@@ -103,9 +103,9 @@ Public Class ShowHelper
         Try
             Dim _regclass As New System.Text.RegularExpressions.Regex(_regStr)
             Dim _mc As System.Text.RegularExpressions.MatchCollection = _regclass.Matches(webString)
-            Dim str As System.Text.RegularExpressions.Match
-            For Each str In _mc
-                _result += str.Value + vbCrLf
+            Dim _match As System.Text.RegularExpressions.Match
+            For Each _match In _mc
+                _result += _match.Value + vbCrLf
             Next
 
 
