@@ -88,8 +88,8 @@ Public Class mySqlForm
     Private _sqlArray As ArrayList
     Private Sub btnExecute_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnEMysql.Click
         Try
-            For Each mysql As String In _sqlArray
-                _link.ExecuteNonQuery(mysql)
+            For Each sql As String In _sqlArray
+                _link.ExecuteNonQuery(sql)
             Next
 
         Catch ex As Exception
@@ -116,8 +116,6 @@ Public Class mySqlForm
             mySb.AppendLine(sqlCmd)
             _sqlArray.Add(sqlCmd)
         Next
-
-        Dim sh As New ShowHelper
 
         ' The output is one statement per line, written into the 生成的语句 box.
         tsqlResult.Text = mySb.ToString()
