@@ -28,9 +28,7 @@ Public Class readoledb
             Dim reader As OleDbDataReader = command.ExecuteReader()
 
             While reader.Read()
-                Dim _fldc As Integer = reader.FieldCount
-
-                For m As Integer = 0 To _fldc - 1
+                For m As Integer = 0 To reader.FieldCount - 1
                     ' A field whose text is empty, NULL included, is written as the placeholder
                     ' text, not as nothing; a number is compared by its text too.
                     If reader(m).ToString() = "" Then
