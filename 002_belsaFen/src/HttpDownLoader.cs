@@ -38,12 +38,10 @@ namespace belsaFen
 				{
 					// An unknown encoding name throws before the page is opened, so no response is left open.
 					System.Text.Encoding coding = System.Text.Encoding.GetEncoding(webCoding);
-					System.IO.Stream fp = wc.OpenRead(uri);
-                    using (System.IO.StreamReader reader = new StreamReader(fp,
+                    using (System.IO.StreamReader reader = new StreamReader(wc.OpenRead(uri),
                         coding))
                     {
-                        string result = reader.ReadToEnd();
-                        return result;
+                        return reader.ReadToEnd();
                     }
 				}
 				catch (System.Net.WebException ex)
@@ -56,8 +54,8 @@ namespace belsaFen
 						System.Net.HttpWebResponse resp = (System.Net.HttpWebResponse)ex.Response;
 						switch (resp.StatusCode)
 						{
-							case (System.Net.HttpStatusCode.Unauthorized):
-							case (System.Net.HttpStatusCode.NotFound):
+							case System.Net.HttpStatusCode.Unauthorized:
+							case System.Net.HttpStatusCode.NotFound:
 								return null;
 							default:
 								throw ex;
