@@ -25,14 +25,10 @@ namespace belsaFen
             try
             {
                 string  saveImageWithPath = _savePath;
-                string imageUrl = _downFileUrl;
-                WebClient wbclient = new WebClient();//用户响应url路径中返回的数据
-                WebRequest wbRequest = WebRequest.Create(imageUrl);
+                WebRequest wbRequest = WebRequest.Create(_downFileUrl);
                 wbResponse = wbRequest.GetResponse();
                 long imageSize = wbResponse.ContentLength;
                 Stream wbStream = wbResponse.GetResponseStream();
-
-                StreamReader wbReader = new StreamReader(wbStream);
 
                 // The buffer is sized from the Content-Length header, and the loop reads until the
                 // buffer is full or the stream ends. A response sent in chunks has no length (-1):
@@ -45,16 +41,16 @@ namespace belsaFen
                     buffer = chunks.ToArray();
                 }
                 else buffer = new byte[imageSize];
-                int shangbuffer = buffer.Length;
+                int remaining = buffer.Length;
                 int len = 0;
                 while (imageSize > 0)
                 {
-                    int size = wbStream.Read(buffer, len, shangbuffer);
+                    int size = wbStream.Read(buffer, len, remaining);
                     if (size == 0) break;
                     len += size;
-                    shangbuffer -= size;
+                    remaining -= size;
                 }
-                if (len < imageSize) throw new IOException("文件没有下载完整: " + imageUrl);
+                if (len < imageSize) throw new IOException("文件没有下载完整: " + _downFileUrl);
                 if (File.Exists(saveImageWithPath)) // 如果文件已经存在
                 {
                     // On a name clash a random number from 0 to 999 goes in before the extension,
@@ -81,7 +77,6 @@ namespace belsaFen
                     fs.Write(buffer, 0, buffer.Length);
 
                 wbStream.Close();
-                wbReader.Close();
                 return true;
             }
             catch (WebException ex)
